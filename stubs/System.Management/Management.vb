@@ -12,8 +12,8 @@ Public Class ManagementClass
     End Sub
 
     Public Function GetInstances() As IEnumerable(Of ManagementObject)
-        Dim file As String = Path.Combine(Environment.GetEnvironmentVariable("WMI_DATA"), className & ".tsv")
-        Dim lines() As String = System.IO.File.ReadAllLines(file)
+        Dim dataFile As String = Path.Combine(Environment.GetEnvironmentVariable("WMI_DATA"), className & ".tsv")
+        Dim lines() As String = File.ReadAllLines(dataFile)
         Dim names() As String = lines(0).Split(ControlChars.Tab)
         Dim instances As New List(Of ManagementObject)
         For Each line As String In lines.Skip(1)
