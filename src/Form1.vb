@@ -139,6 +139,8 @@ Public Class Form1
         Else
             e.DrawDefault = True
         End If
+        wingdings.Dispose()
+        centerText.Dispose()
 
     End Sub
 
