@@ -61,34 +61,34 @@ Public Class Form1
         Dim partdevice As String = s.Substring(quotePos, s.Length - quotePos)
         partdevice = partdevice.Substring(1, partdevice.Length - 2)
 
-        Dim s2 As Object
-        s2 = Split(partdevice, ",", -1, vbBinaryCompare)
+        Dim parts As Object
+        parts = Split(partdevice, ",", -1, vbBinaryCompare)
 
-        Dim s3 As String = s2(0)
-        Dim s4 As String = s2(1)
+        Dim diskText As String = parts(0)
+        Dim partText As String = parts(1)
 
-        Dim hash As Integer = s3.IndexOf("#")
-        Dim sharp As Integer = s4.IndexOf("#")
+        Dim diskHash As Integer = diskText.IndexOf("#")
+        Dim partHash As Integer = partText.IndexOf("#")
 
-        partdevice = s3.Substring(hash + 1, s3.Length - hash - 1) + ":" + s4.Substring(sharp + 1, s4.Length - sharp - 1)
+        partdevice = diskText.Substring(diskHash + 1, diskText.Length - diskHash - 1) + ":" + partText.Substring(partHash + 1, partText.Length - partHash - 1)
         Return partdevice
     End Function
 
     ''' <summary>
-    ''' Turns "Disk #0, Partition #1" into "0:1"; input without a comma fails on s2(1).
+    ''' Turns "Disk #0, Partition #1" into "0:1"; input without a comma fails on parts(1).
     ''' </summary>
     Private Function StripPartInfo2(ByVal s As String)
         'attempts to shorten the device id name so that it looks like regular partition information eg: 1:2
-        Dim s2 As Object
-        s2 = Split(s, ",", -1, vbBinaryCompare)
+        Dim parts As Object
+        parts = Split(s, ",", -1, vbBinaryCompare)
 
-        Dim s3 As String = s2(0)
-        Dim s4 As String = s2(1)
+        Dim diskText As String = parts(0)
+        Dim partText As String = parts(1)
 
-        Dim hash As Integer = s3.IndexOf("#")
-        Dim sharp As Integer = s4.IndexOf("#")
+        Dim diskHash As Integer = diskText.IndexOf("#")
+        Dim partHash As Integer = partText.IndexOf("#")
 
-        Dim partdevice As String = s3.Substring(hash + 1, s3.Length - hash - 1) + ":" + s4.Substring(sharp + 1, s4.Length - sharp - 1)
+        Dim partdevice As String = diskText.Substring(diskHash + 1, diskText.Length - diskHash - 1) + ":" + partText.Substring(partHash + 1, partText.Length - partHash - 1)
         Return partdevice
     End Function
 
