@@ -61,8 +61,8 @@ Public Class Form1
         Dim partdevice As String = s.Substring(quotePos, s.Length - quotePos)
         partdevice = partdevice.Substring(1, partdevice.Length - 2)
 
-        Dim parts As Object
-        parts = Split(partdevice, ",", -1, vbBinaryCompare)
+        Dim parts As String()
+        parts = Split(partdevice, ",")
 
         Dim diskText As String = parts(0)
         Dim partText As String = parts(1)
@@ -79,8 +79,8 @@ Public Class Form1
     ''' </summary>
     Private Function StripPartInfo2(ByVal s As String)
         'attempts to shorten the device id name so that it looks like regular partition information eg: 1:2
-        Dim parts As Object
-        parts = Split(s, ",", -1, vbBinaryCompare)
+        Dim parts As String()
+        parts = Split(s, ",")
 
         Dim diskText As String = parts(0)
         Dim partText As String = parts(1)
