@@ -25,7 +25,7 @@ Public Class Form1
         For Each partInfo In queryPart.GetInstances() 'Iterate partitions in query result
             ' Must yield the same text as StripPartInfo so the lookup below finds the drive
             ' letter.
-            Dim partnum As String = StripPartInfo2(partInfo.GetPropertyValue("DeviceID")) 'Retrieve partion number and offset
+            Dim partnum As String = StripDeviceID(partInfo.GetPropertyValue("DeviceID")) 'Retrieve partion number and offset
             Dim offset As Long = partInfo.GetPropertyValue("StartingOffset")
 
             partition = partlist.Items.Add(partnum) 'Add partition information to partition list
@@ -77,7 +77,7 @@ Public Class Form1
     ''' <summary>
     ''' Turns "Disk #0, Partition #1" into "0:1"; input without a comma fails on parts(1).
     ''' </summary>
-    Private Function StripPartInfo2(ByVal s As String)
+    Private Function StripDeviceID(ByVal s As String)
         'attempts to shorten the device id name so that it looks like regular partition information eg: 1:2
         Dim parts As String()
         parts = Split(s, ",")
